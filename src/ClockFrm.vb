@@ -480,14 +480,14 @@ Public Class ClockFrm
         isStop = False
         If yxNum = 1000 Then
             Do Until isStop
-                Play_YinXiao("Sounds\音效\" & yxName, AudioPlayMode.WaitToComplete)
+                Play_Music("Sounds\音效\" & yxName, AudioPlayMode.WaitToComplete)
                 Thread.Sleep(500)
             Loop
         Else
             Dim i As Integer
             For i = 1 To yxNum Step 1
                 If isStop Then Exit For
-                Play_YinXiao("Sounds\音效\" & yxName, AudioPlayMode.WaitToComplete)
+                Play_Music("Sounds\音效\" & yxName, AudioPlayMode.WaitToComplete)
                 Thread.Sleep(500)
             Next
         End If
@@ -510,6 +510,8 @@ Public Class ClockFrm
         NotifyIcon1.Visible = False
         timeFrm.Close()
         Application.DoEvents()
+        ' Mono's Application.Exit also raises Closing, which ClockFrm_Closing would cancel.
+        RemoveHandler MyBase.Closing, AddressOf ClockFrm_Closing
         Application.Exit()
     End Sub
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关于ToolStripMenuItem.Click

@@ -33,7 +33,7 @@ Partial Public Class MainForm
         SendMessage(Me.Handle, 274, 61458, 0)
     End Sub
 
-    Private Sub Label33_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.MouseEnter, Label2.MouseEnter, Label4.MouseEnter
+    Private Sub Label33_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.MouseEnter, Label2.MouseEnter, Label4.MouseEnter, Label5.MouseEnter, Label6.MouseEnter
         Dim labd = CType(sender, Label)
         ' Tag "1" marks the selected tab. Hover styling is skipped for it so the selected look is
         ' not overwritten.
@@ -44,7 +44,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Label_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.MouseLeave, Label2.MouseLeave, Label4.MouseLeave
+    Private Sub Label_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.MouseLeave, Label2.MouseLeave, Label4.MouseLeave, Label5.MouseLeave, Label6.MouseLeave
         Dim labd = CType(sender, Label)
         If labd.Tag <> "1" Then
             labd.ForeColor = Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(255, Byte))
@@ -53,7 +53,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Public Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
         ' Clicking the already selected tab does nothing, so the picker is not reset to now again.
         If Label1.Tag = "1" Then Exit Sub
         clearbackcolor()
@@ -66,7 +66,7 @@ Partial Public Class MainForm
         zbPanel.BringToFront()
     End Sub
 
-    Private Sub Label123_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.Click, Label2.Click, Label4.Click
+    Private Sub Label123_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.Click, Label2.Click, Label4.Click, Label5.Click, Label6.Click
         Dim labd = CType(sender, Label)
         If labd.Tag = "1" Then Exit Sub
         clearbackcolor()
@@ -185,7 +185,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub 弹窗内容编辑ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 弹窗内容编辑ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弹窗内容编辑ToolStripMenuItem.Click
         If 弹窗内容编辑ToolStripMenuItem.Image Is Nothing Then
             弹窗内容编辑ToolStripMenuItem.Image = My.Resources.Resource.对钩
             MsgTxtBVisible = True
@@ -234,7 +234,7 @@ Partial Public Class MainForm
                 DingS = True
                 clrLabel2.BackColor = Color.FromArgb(CType(126, Byte), CType(186, Byte), CType(40, Byte))
                 dsListBox1.ClearSelected()
-                PauseWait(3000)
+                Sleep(3000)
                 countDS = 0
                 ToolTip1.SetToolTip(dsStartBtn, "")
                 ' A stored "True" makes DSForm_Load restart timing on the next launch.

@@ -90,7 +90,7 @@ Partial Public Class MainForm
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yxPictureBox2.Click
         If yxComboBox3.Items.Count > 0 Then
-            Play_YinXiao("Sounds\音效\" & yxComboBox3.Text, AudioPlayMode.Background)
+            Play_Music("Sounds\音效\" & yxComboBox3.Text, AudioPlayMode.Background)
         End If
     End Sub
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles yxPictureBox1.Click
@@ -360,7 +360,7 @@ Partial Public Class MainForm
     End Sub
 #End Region
 
-    Private Sub ShiDuanSaveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShiDuanSaveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShiDuanSaveBtn.Click
         ' The "HH:MM" text becomes an hour number with a half step. For example, "08:30" gives 8.5
         ' and "08:00" gives 8.0. The first two characters must be the hour.
         Dim 开始 As Double = SDComboBox3.Text.Substring(0, 2) & "." & If(SDComboBox3.Text.Substring(SDComboBox3.Text.Length - 2, 2) = 30, 5, 0)
@@ -413,7 +413,7 @@ Partial Public Class MainForm
     End Sub
 #End Region
 
-    Private Sub 清空列表ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 清空列表ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 清空列表ToolStripMenuItem.Click
         dsListBox1.Items.Clear()
         SetTime.Clear()
         Choice.Clear()
@@ -422,7 +422,7 @@ Partial Public Class MainForm
         File.WriteAllText(Path.Combine(Application.StartupPath, "lst.dat"), "")
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         '删除选中闹铃
         Dim index As Integer = dsListBox1.SelectedIndex
         If dsListBox1.SelectedIndex = -1 Then
@@ -455,7 +455,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub zbSaveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub zbSaveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zbStartBtn.Click
         If zbStartBtn.Text = "取消" Then
             ToolTip1.SetToolTip(zbStartBtn, "")
             zbStartBtn.Text = "应用"
@@ -550,14 +550,14 @@ Partial Public Class MainForm
         MsgBox(dsListBox1.Items(dsListBox1.SelectedIndex) & "666")
     End Sub
 
-    Private Sub jgCheckBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub jgCheckBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles jgCheckBox1.Click
         If jgCheckBox1.Checked Then
             ' The pair stays mutually exclusive, but both boxes may be left unchecked.
             jgCheckBox2.Checked = False
         End If
     End Sub
 
-    Private Sub jgCheckBox2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub jgCheckBox2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles jgCheckBox2.Click
         If jgCheckBox2.Checked Then
             jgCheckBox1.Checked = False
         End If
@@ -576,7 +576,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub 时段Panel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub 时段Panel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles 时段Panel.Paint
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         e.Graphics.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
         e.Graphics.DrawRectangle(penM, New Rectangle(SDComboBox1.Left, SDComboBox1.Top, SDComboBox1.Width, SDComboBox1.Height))

@@ -26,6 +26,24 @@ Partial Public Class MainForm
     ''' The composition state is re-read each time the window is created and cached for WndProc; the
     ''' class drop shadow is only added when composition is off.
     ''' </summary>
+    Private m_aeroEnabled As Boolean
+    Private Const CS_DROPSHADOW As Integer = &H20000
+    Private Const WM_NCPAINT As Integer = &H85
+    Private Const WM_NCHITTEST As Integer = &H84
+    Private Const WM_ACTIVATEAPP As Integer = &H1C
+
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Private Shared Function DwmIsCompositionEnabled(ByRef enabled As Integer) As Integer
+    End Function
+
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Private Shared Function DwmSetWindowAttribute(ByVal hwnd As IntPtr, ByVal attr As Integer, ByRef attrValue As Integer, ByVal attrSize As Integer) As Integer
+    End Function
+
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Private Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarInset As MARGINS) As Integer
+    End Function
+
     Protected Overrides ReadOnly Property CreateParams As CreateParams
         Get
             m_aeroEnabled = CheckAeroEnabled()
@@ -91,7 +109,7 @@ Partial Public Class MainForm
         Me.UpdateStyles()
     End Sub
 
-    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '设置UI字体大小
         Try
@@ -251,7 +269,7 @@ Partial Public Class MainForm
         ToolTip2.SetToolTip(TextBox1, "不添加文字，将会使用预置内容显示！" + vbCrLf + "不想添加文字并且禁止输入框显示" + vbCrLf + "在定时界面空白处试试鼠标右键")
     End Sub
 
-    Private Sub saveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub saveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsgSaveBtn.Click
         If Not Directory.Exists(Path.Combine(Application.StartupPath, "Msgfiles")) Then
             Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Msgfiles"))
         End If
@@ -298,7 +316,7 @@ Partial Public Class MainForm
         Return retStr
     End Function
 
-    Private Sub TextBox1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.DoubleClick
         TextBox1.SelectAll()
     End Sub
 
@@ -426,7 +444,7 @@ Partial Public Class MainForm
         closeBtn.Image = My.Resources.Resource.关闭_白1
     End Sub
 
-    Private Sub MainForm_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub MainForm_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         '设置窗体边框
         e.Graphics.DrawLine(penfrmBorder, 0, 3, 0, Me.Height - 3)
         e.Graphics.DrawLine(penfrmBorder, 2, 0, 0, 2)

@@ -1,4 +1,4 @@
-Public Class myScreen
+Public Module myScreen
     Public Image As Bitmap
     Private ispick As Boolean = False
     Private bmp As Bitmap, g As Graphics
@@ -46,4 +46,4 @@ Public Class myScreen
         Return cur
     End Function
 
-End Class
+End Module
