@@ -28,6 +28,9 @@ Public Class about
         PictureBox3.Location = New Point(0, 0)
         Panel1.Location = New Point(0, 0)
 
+        ' Puts the close button 12 px in from the top-right corner, before the hidden strings are
+        ' read: with the placeholder keys they can't be, and the rest of Load is skipped.
+        closeBtn.Location = New Point(Me.Width - closeBtn.Width - 12, 12)
 
         Label1.BackColor = Color.Transparent
         Label1.Text = BSAPI.DecryptDes("bmPhtzcFpx3k5OAf4XOr/Zw2gO6JMctFgmGdIYW5pGjV/jlT4FDNFlCsldPgntDlteq9rv50s1xBGB9H699Uc2Wzeyp3baFPbIIKxs2gkwiOrTFXIGEDxg==", "KEY_HERE", "IV_HERE1") & GetLastWriteTime()
@@ -39,8 +42,6 @@ Public Class about
         LinkLabel1.Location = New Point(Label1.Left + 3, Label1.Top + Label1.Height + 5)
         LinkLabel1.LinkBehavior = LinkBehavior.NeverUnderline
 
-        ' Puts the close button 12 px in from the top-right corner.
-        closeBtn.Location = New Point(Me.Width - closeBtn.Width - 12, 12)
         mH = Height
         Me.closeBtn.Select()
     End Sub
