@@ -1,7 +1,8 @@
 Public Class exitFrm
     Private Sub yesBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yesBtn.Click
-        ' EXITAPP runs once this dialog's modal loop has ended, or that loop would take the quit message.
-        Me.Close()
+        ' Hiding ends this dialog's modal loop at once; EXITAPP then runs in the main loop, since a modal
+        ' loop would take its quit message and the program would go on.
+        Me.Hide()
         ClockFrm.BeginInvoke(New MethodInvoker(AddressOf ClockFrm.EXITAPP))
     End Sub
 

@@ -12,8 +12,11 @@ Imports TimeTip
 ''' </summary>
 Friend Module Program
     Private host As Control
-    Private context As New ApplicationContext()
-    Private loopThread As Thread
+    Private context As ApplicationContext
+    Private ReadOnly ready As New ManualResetEvent(False)
+    Private finished As Boolean
+    ''' <summary>How many times the message loop has ended (Application.Exit ends it; it is then run again).</summary>
+    Public LoopEnds As Integer
 
     Public ReadOnly Property Forms As TimeTip.My.MyProject.MyForms
         Get
@@ -27,21 +30,34 @@ Friend Module Program
         End Get
     End Property
 
+    ''' <summary>
+    ''' The message loop of the process's main thread, where the program's forms live as when it is
+    ''' started; the tests run on other threads and reach it through Ui.
+    ''' </summary>
+    Public Sub RunUi()
+        host = New Control()
+        Dim h = host.Handle
+        ready.Set()
+        ' The program's own context, as its start runs it.
+        context = TimeTip.My.MyProject.Application.ApplicationContext
+        Do
+            Application.Run(context)
+            LoopEnds += 1
+        Loop Until finished
+    End Sub
+
+    ''' <summary>Ends the message loop when the tests are done.</summary>
+    Public Sub StopUi()
+        finished = True
+        Ui(Sub()
+               CloseAll()
+               Application.ExitThread()
+           End Sub)
+    End Sub
+
     ''' <summary>Runs the action on the UI thread; its exceptions reach the test.</summary>
     Public Sub Ui(ByVal action As Action)
-        If loopThread Is Nothing OrElse Not loopThread.IsAlive Then
-            Dim ready As New ManualResetEvent(False)
-            loopThread = New Thread(Sub()
-                                        host = New Control()
-                                        Dim h = host.Handle
-                                        ready.Set()
-                                        context = New ApplicationContext()
-                                        Application.Run(context)
-                                    End Sub) With {.IsBackground = True}
-            loopThread.SetApartmentState(ApartmentState.STA)
-            loopThread.Start()
-            ready.WaitOne()
-        End If
+        ready.WaitOne()
         Dim failure As Exception = Nothing
         host.Invoke(Sub()
                         Try
@@ -63,7 +79,6 @@ Friend Module Program
         Dim until As Date = Date.Now.AddMilliseconds(ms)
         Do
             Dim ok As Boolean
-            If Ended Then Return condition()
             Ui(Sub() ok = condition())
             If ok Then Return True
             Thread.Sleep(100)
@@ -71,31 +86,13 @@ Friend Module Program
         Return False
     End Function
 
-    ''' <summary>True once the UI thread's message loop has ended (Application.Exit).</summary>
-    Public ReadOnly Property Ended As Boolean
-        Get
-            Return loopThread IsNot Nothing AndAlso Not loopThread.IsAlive
-        End Get
-    End Property
-
-    ''' <summary>Ends the UI thread when the tests are done.</summary>
-    Public Sub StopUi()
-        If loopThread IsNot Nothing AndAlso loopThread.IsAlive Then
-            ' Mono's NotifyIcon finalizer needs the UI thread's X connection still open.
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
-            host.Invoke(Sub() Application.ExitThread())
-            loopThread.Join(5000)
-        End If
-    End Sub
-
     ''' <summary>Clears the program's files, writes config.ini with the given [Data] lines and starts the program.</summary>
     Public Sub Start(ParamArray data As String())
         Ui(AddressOf CloseAll)
         File.Delete(Path.Combine(Dir, "lst.dat"))
         If Directory.Exists(Path.Combine(Dir, "Msgfiles")) Then Directory.Delete(Path.Combine(Dir, "Msgfiles"), True)
-        ' No network here: the time source is this machine, a port that refuses.
-        File.WriteAllLines(Path.Combine(Dir, "config.ini"), {"[Data]", "NetTimeUrl=http://127.0.0.1:9/"}.Concat(data))
+        ' No network here: unless the test names one, the time source is a port of this machine that refuses.
+        File.WriteAllLines(Path.Combine(Dir, "config.ini"), {"[Data]"}.Concat(data).Concat({"NetTimeUrl=http://127.0.0.1:9/"}))
         Restart()
     End Sub
 
@@ -117,13 +114,32 @@ Friend Module Program
 
     Private Sub CloseAll()
         context.MainForm = Nothing
+        ' As when the process ends: the tray icon goes (Mono's NotifyIcon is not disposed with its container),
+        ' and the forms' own timers stop with them.
+        For Each clock In Application.OpenForms.OfType(Of ClockFrm).ToList()
+            clock.NotifyIcon1.Dispose()
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            For Each timerField In f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(Windows.Forms.Timer))
+                CType(timerField.GetValue(f), Windows.Forms.Timer)?.Stop()
+            Next
             f.Dispose()
         Next
     End Sub
 
     Public Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+    End Function
+
+    ''' <summary>Waits for a message box with the given caption (shown by a thread of the program) and answers it.</summary>
+    Public Function Answer(ByVal caption As String, ByVal result As DialogResult) As Form
+        Dim box As Form = Nothing
+        Assert.True(WaitFor(Function()
+                                box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = caption)
+                                Return box IsNot Nothing
+                            End Function))
+        box.Invoke(Sub() box.DialogResult = result)
+        Return box
     End Function
 
     Public Function Ini(ByVal key As String) As String
@@ -133,6 +149,19 @@ Friend Module Program
     ''' <summary>Raises a control's Click as a mouse click does.</summary>
     Public Sub Click(ByVal c As Control)
         CallPrivate(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a button as the mouse does: button down and up reach its window as messages of the loop
+    ''' that is running (Mono's XplatUI.PostMessage), not as a call made from outside it.
+    ''' </summary>
+    Public Sub MouseClick(ByVal c As Control)
+        Dim xplat As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Dim post = xplat.GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).First(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters().Length = 4)
+        Dim msg As Type = post.GetParameters()(1).ParameterType
+        Dim at As New IntPtr(5 << 16 Or 5)
+        post.Invoke(Nothing, {c.Handle, [Enum].ToObject(msg, &H201), New IntPtr(1), at})
+        post.Invoke(Nothing, {c.Handle, [Enum].ToObject(msg, &H202), IntPtr.Zero, at})
     End Sub
 
     ''' <summary>Calls a private member of one of the program's objects.</summary>

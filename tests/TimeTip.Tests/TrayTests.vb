@@ -83,6 +83,7 @@ Public Class TrayTests
     <Fact>
     Public Sub J20_exit_asks_first_cancel_keeps_running_and_yes_ends_the_program()
         Start()
+        Dim ends As Integer = LoopEnds
         Dim clock As ClockFrm = Nothing
         Ui(Sub() clock = Forms.ClockFrm)
         UiAsync(Sub() clock.退出ToolStripMenuItem.PerformClick())
@@ -93,8 +94,8 @@ Public Class TrayTests
 
         UiAsync(Sub() clock.退出ToolStripMenuItem.PerformClick())
         Assert.True(WaitFor(Function() OpenForm(Of exitFrm)() IsNot Nothing))
-        UiAsync(Sub() OpenForm(Of exitFrm)().yesBtn.PerformClick())
-        Assert.True(WaitFor(Function() Ended))
+        Ui(Sub() MouseClick(OpenForm(Of exitFrm)().yesBtn))
+        Assert.True(WaitFor(Function() LoopEnds > ends))
         Assert.True(clock.IsDisposed)
         Assert.False(clock.NotifyIcon1.Visible)
     End Sub
