@@ -148,7 +148,7 @@ Public Module BSAPI
 #Region "文件和声音"
     ''' <summary>读入图片后不占用文件。</summary>
     Public Function SafeImageFromFile(ByVal path As String) As Image
-        Using img As Image = Image.FromStream(New MemoryStream(IO.File.ReadAllBytes(path)))
+        Using img As Image = System.Drawing.Image.FromStream(New MemoryStream(IO.File.ReadAllBytes(path)))
             Return New Bitmap(img)
         End Using
     End Function

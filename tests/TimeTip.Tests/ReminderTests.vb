@@ -3,6 +3,14 @@ Imports TimeTip
 
 ''' <summary>The reminders: hourly chimes, scheduled and interval reminders and the windows they bring up.</summary>
 Public Class ReminderTests
+    ''' <summary>Adds a time on the 定时 tab as a user does: the picker, a checked choice and 添加.</summary>
+    Private Shared Sub AddTime(ByVal m As MainForm, ByVal minutesAhead As Integer, ByVal choice As CheckBox)
+        Click(m.Label2)
+        m.dsDateTimePicker1.Value = Date.Now.AddMinutes(minutesAhead)
+        choice.Checked = True
+        m.dsAddBtn.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub J08_hourly_chimes_save_the_checked_slots_and_run_until_cancelled()
         Start()
@@ -45,10 +53,7 @@ Public Class ReminderTests
         Dim entry As String = ""
         Ui(Sub()
                Dim m As MainForm = Forms.MainForm
-               Click(m.Label2)
-               m.dsDateTimePicker1.Value = Date.Now.AddMinutes(2)
-               m.dsCheckBox3.Checked = True
-               m.dsAddBtn.PerformClick()
+               AddTime(m, 2, m.dsCheckBox3)
                entry = m.dsDateTimePicker1.Value.ToString("HH:mm:00") & " - 弹窗"
                Assert.Equal(entry, m.dsListBox1.Items(0))
                m.dsStartBtn.PerformClick()
@@ -82,14 +87,9 @@ Public Class ReminderTests
         Start()
         Ui(Sub()
                Dim m As MainForm = Forms.MainForm
-               Click(m.Label2)
-               m.dsDateTimePicker1.Value = Date.Now.AddMinutes(5)
-               m.dsCheckBox1.Checked = True
-               m.dsAddBtn.PerformClick()
+               AddTime(m, 5, m.dsCheckBox1)
                m.dsCheckBox1.Checked = False
-               m.dsCheckBox3.Checked = True
-               m.dsDateTimePicker1.Value = Date.Now.AddMinutes(6)
-               m.dsAddBtn.PerformClick()
+               AddTime(m, 6, m.dsCheckBox3)
                m.dsListBox1.SelectedIndex = 0
                CallPrivate(m, "dsListBox1_KeyDown", m.dsListBox1, New KeyEventArgs(Keys.Delete))
                Assert.Equal(1, m.dsListBox1.Items.Count)
@@ -104,10 +104,7 @@ Public Class ReminderTests
         Start()
         Ui(Sub()
                Dim m As MainForm = Forms.MainForm
-               Click(m.Label2)
-               m.dsDateTimePicker1.Value = Date.Now.AddMinutes(2)
-               m.dsCheckBox3.Checked = True
-               m.dsAddBtn.PerformClick()
+               AddTime(m, 2, m.dsCheckBox3)
                m.dsStartBtn.PerformClick()
                ' The list keeps minutes; the time is moved two seconds ahead so as not to wait for one.
                SetTime(0) = Date.Now.AddSeconds(2).ToString("HH:mm:ss")
@@ -126,11 +123,8 @@ Public Class ReminderTests
         Dim msgFile As String = ""
         Ui(Sub()
                Dim m As MainForm = Forms.MainForm
-               Click(m.Label2)
                m.弹窗内容编辑ToolStripMenuItem.PerformClick()
-               m.dsDateTimePicker1.Value = Date.Now.AddMinutes(3)
-               m.dsCheckBox3.Checked = True
-               m.dsAddBtn.PerformClick()
+               AddTime(m, 3, m.dsCheckBox3)
                Assert.True(m.MsgPanel.Visible)
                m.TextBox1.Text = "起来喝杯水"
                m.MsgSaveBtn.PerformClick()
