@@ -592,7 +592,7 @@ Public Class ClockFrm
                 If box.Count = 3 Then
                     Dim xinxi As String
                     If box(0).Equals("公历") Then
-                        xinxi = 生日提示(CDate(CStr(todayDate.Year) & "/" & CDate(box(2)).Month & "/" & CDate(box(2)).Day), box(1), box(0))
+                        xinxi = 生日提示(DateSerial(todayDate.Year, CDate(box(2)).Month, CDate(box(2)).Day), box(1), box(0))
                     Else
                         ' A lunar birthday uses this year's month and day, converted to a solar
                         ' date.
@@ -612,7 +612,7 @@ Public Class ClockFrm
                                 If box(0) = "农历" Then
                                     gl = GetCovertDate(True, CDate(CStr(todayDate.Year + 1) & "/" & CDate(box(2)).Month & "/" & CDate(box(2)).Day))
                                 Else
-                                    gl = CDate(CStr(todayDate.Year + 1) & "/" & CDate(box(2)).Month & "/" & CDate(box(2)).Day)
+                                    gl = DateSerial(todayDate.Year + 1, CDate(box(2)).Month, CDate(box(2)).Day)
                                 End If
                                 Dim newinfo = 生日提示(gl, box(1), box(0))
                                 ' Renaming "今" to "明" turns the "今年" wording into "明年".

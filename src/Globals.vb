@@ -17,7 +17,7 @@ Public Module Globals
     Public JianGeTiXing As Boolean, JGXuanZhe As Integer, jgMsgtip As Boolean, ITT As Integer, theTime As Date
     Public isStop As Boolean
     '声音
-    Public 报时人 As String = "Sounds\亲和温柔~艾夏", yuyinName As String = "时间到了.wav", yxName As String = ""
+    Public 报时人 As String = "Sounds\亲和温柔~艾夏", yuyinName As String = "时间到了.wav", yxName As String = "叮咚.wav"
     Public yxNum As Integer = 3, YuYin As Boolean, YinXiao As Boolean
     '弹窗
     Public XXBackClr As Color, XXFontClr As Color

@@ -325,7 +325,7 @@ Partial Public Class MainForm
         Dim strFil As New StringBuilder
         With dsListBox1.Items
             For i = 0 To dsListBox1.Items.Count - 1
-                strFil.AppendLine(.Item(i).ToString())
+                strFil.Append(.Item(i).ToString() & vbCrLf)
             Next
         End With
         ' Removing the final line break stops ReadTime from producing an empty last line, which

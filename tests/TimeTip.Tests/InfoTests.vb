@@ -64,6 +64,21 @@ Public Class InfoTests
     End Sub
 
     <Fact>
+    Public Sub J06_a_29_February_birthday_shows_its_line_in_a_year_without_that_day()
+        Start("NetTimeUrl=" & TimeServer(#6/1/2027 10:00:00 AM#))
+        Answer("时间错误", DialogResult.No)
+        Dim info As infoFrm = OpenInfo()
+        Ui(Sub()
+               info.ToolStripMenuItem2.PerformClick()
+               Forms.生日计算.NameBox.Text = "小红"
+               Forms.生日计算.BirthPicker.Value = #2/29/2000#
+               Forms.生日计算.SaveBtn.PerformClick()
+               info.关闭ToolStripMenuItem.PerformClick()
+           End Sub)
+        Assert.Contains("小红 的公历生日", OpenInfo().Label1.Text)
+    End Sub
+
+    <Fact>
     Public Sub Lunar_dates_name_leap_months_and_find_new_years_eve_at_the_end_of_a_short_last_month()
         Assert.Equal("乙巳蛇年 闰六月初一", 公历转农历日期(#7/25/2025#))
         Assert.Equal("除夕", 中国节日3(#2/16/2026#))

@@ -103,7 +103,8 @@ Friend Module Program
     Public Sub Restart()
         Ui(Sub()
                CloseAll()
-               SetTime.Clear() : Choice.Clear() : timeList.Clear()
+               ' The shared module's fields take their first values again, as in a new process.
+               GetType(Globals).TypeInitializer.Invoke(Nothing, Nothing)
                DingS = False : JianGeTiXing = False : ZBrunning = False : zhengdian = False : bandian = False
                startZhengBan = False : MsgTxtBVisible = False : backpicture = Nothing : isStop = False
                ' As the program's start: ClockFrm is the main form, and the program ends when it closes.

@@ -50,23 +50,26 @@ Public Class ReminderTests
     <Fact>
     Public Sub J09_scheduled_reminder_is_added_applied_kept_encrypted_and_comes_back_after_a_restart()
         Start()
-        Dim entry As String = ""
+        Dim entries As Object() = Nothing
         Ui(Sub()
                Dim m As MainForm = Forms.MainForm
                AddTime(m, 2, m.dsCheckBox3)
-               entry = m.dsDateTimePicker1.Value.ToString("HH:mm:00") & " - 弹窗"
-               Assert.Equal(entry, m.dsListBox1.Items(0))
+               Assert.Equal(m.dsDateTimePicker1.Value.ToString("HH:mm:00") & " - 弹窗", m.dsListBox1.Items(0))
+               AddTime(m, 3, m.dsCheckBox1)
+               Assert.EndsWith(" - 语音 + 弹窗", m.dsListBox1.Items(1).ToString())
+               entries = m.dsListBox1.Items.Cast(Of Object).ToArray()
                m.dsStartBtn.PerformClick()
                Assert.Equal("取消", m.dsStartBtn.Text)
                Assert.True(DingS)
-               Assert.Equal(1, existUsable)
+               Assert.Equal(2, existUsable)
            End Sub)
-        Assert.Equal("False|False|True|True", Ini("定时选项"))
+        Assert.Equal("True|False|True|True", Ini("定时选项"))
         Assert.DoesNotContain("弹窗", File.ReadAllText(Path.Combine(Dir, "lst.dat")))
         Restart()
         Ui(Sub()
-               Assert.Equal(entry, Forms.MainForm.dsListBox1.Items(0))
-               Assert.Equal(3, Choice(0))
+               Assert.Equal(entries, Forms.MainForm.dsListBox1.Items.Cast(Of Object).ToArray())
+               Assert.Equal(New List(Of Integer) From {3, 4}, Choice)
+               Assert.Equal(2, existUsable)
                Assert.Equal("取消", Forms.MainForm.dsStartBtn.Text)
            End Sub)
     End Sub
@@ -156,14 +159,18 @@ Public Class ReminderTests
         Ui(Sub()
                Dim m As MainForm = Forms.MainForm
                m.jgComboBox2.SelectedIndex = 1
+               m.jgCheckBox2.Checked = True
                m.jgCheckBox3.Checked = True
                m.jgStartBtn.PerformClick()
                Assert.Equal("取消", m.jgStartBtn.Text)
                Assert.True(JianGeTiXing)
                Assert.Equal(1, ITT)
+               ' With no Voice setting, the effect played is the one the 声音 tab shows, and it exists.
+               Assert.Equal(m.yxComboBox3.Text, yxName)
+               Assert.True(File.Exists(Path.Combine(Dir, "Sounds", "音效", yxName)))
                theTime = Date.Now.AddSeconds(-1)
            End Sub)
-        Assert.Equal("False|False|True|True|0|1", Ini("间隔选项"))
+        Assert.Equal("False|True|True|True|0|1", Ini("间隔选项"))
         Assert.True(WaitFor(Function() Application.OpenForms.OfType(Of timeFrm).Any()))
         Ui(Sub() Assert.InRange(theTime, Date.Now.AddSeconds(50), Date.Now.AddSeconds(61)))
         Restart()
