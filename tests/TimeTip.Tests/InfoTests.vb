@@ -45,20 +45,25 @@ Public Class InfoTests
            End Sub)
     End Sub
 
-    <Fact>
-    Public Sub J06_birthday_saved_through_its_form_gives_the_countdown_in_todays_info()
-        Start()
+    ''' <summary>Saves a 公历 birthday through the info window's menu and its form, then closes the window.</summary>
+    Private Sub SaveBirthday(ByVal name As String, ByVal birth As Date)
         Dim info As infoFrm = OpenInfo()
         Ui(Sub()
                info.ToolStripMenuItem2.PerformClick()
                Dim birthday As 生日计算 = Forms.生日计算
                Assert.True(birthday.Visible)
-               birthday.NameBox.Text = "小明"
-               birthday.BirthPicker.Value = Date.Today.AddDays(10).AddYears(-30)
+               birthday.NameBox.Text = name
+               birthday.BirthPicker.Value = birth
                birthday.SaveBtn.PerformClick()
                Assert.True(birthday.IsDisposed)
                info.关闭ToolStripMenuItem.PerformClick()
            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J06_birthday_saved_through_its_form_gives_the_countdown_in_todays_info()
+        Start()
+        SaveBirthday("小明", Date.Today.AddDays(10).AddYears(-30))
         Assert.StartsWith("公历|小明|", BSAPI.DecryptDes(Ini("birthday"), "KEY_HERE", "IV__HERE"))
         Assert.Contains("小明 的公历生日还剩 10 天", OpenInfo().Label1.Text)
     End Sub
@@ -67,14 +72,7 @@ Public Class InfoTests
     Public Sub J06_a_29_February_birthday_shows_its_line_in_a_year_without_that_day()
         Start("NetTimeUrl=" & TimeServer(#6/1/2027 10:00:00 AM#))
         Answer("时间错误", DialogResult.No)
-        Dim info As infoFrm = OpenInfo()
-        Ui(Sub()
-               info.ToolStripMenuItem2.PerformClick()
-               Forms.生日计算.NameBox.Text = "小红"
-               Forms.生日计算.BirthPicker.Value = #2/29/2000#
-               Forms.生日计算.SaveBtn.PerformClick()
-               info.关闭ToolStripMenuItem.PerformClick()
-           End Sub)
+        SaveBirthday("小红", #2/29/2000#)
         Assert.Contains("小红 的公历生日", OpenInfo().Label1.Text)
     End Sub
 
