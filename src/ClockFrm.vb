@@ -43,7 +43,7 @@ Public Class ClockFrm
         End If
 
         整点 = Date.Now.Hour + If(Date.Now.Minute = 30, 5, 0) / 10
-        If 整点 = 23 Then
+        If 整点 >= 23 Then
             msg = 报时人 & "\现在是午夜.wav"
         ElseIf 整点 >= 0 AndAlso 整点 < 早上开始 - 0.1 Then
             msg = 报时人 & "\现在是凌晨.wav"
@@ -119,9 +119,10 @@ Public Class ClockFrm
                 ' owner form.
                 If DialogResult.Yes = MessageBox.Show("系统时间与北京时间不一致，是否同步北京时间？", "时间错误", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification) Then
                     ' The time is fetched again after the user answers, so the sync does not use a
-                    ' value that went stale while the dialog was open.
+                    ' value that went stale while the dialog was open. A failed fetch ("0") is a
+                    ' failed sync.
                     netTimeStr = GetNetDateTime()
-                    Dim bl As Boolean = SyncTime(CDate(netTimeStr))
+                    Dim bl As Boolean = netTimeStr <> "0" AndAlso SyncTime(CDate(netTimeStr))
                     If bl Then
                         MsgBox("时间同步成功!", MsgBoxStyle.Information + MsgBoxStyle.SystemModal, "")
                     Else
@@ -366,12 +367,14 @@ Public Class ClockFrm
         检查时间.Start()
         MainForm.Show()
         NotifyIcon1.Visible = True
-        ' The checks in Tick match on second 0 exactly, so they rely on a tick in every second.
+        ' The checks in Tick match on second 0 exactly, so they rely on a tick in every second;
+        ' Tick sets each next tick just after a whole second, so the ticks do not drift past one.
         Timer1.Interval = 1000
         Timer1.Enabled = True
     End Sub
 
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+        Timer1.Interval = 1010 - Date.Now.Millisecond
         If ZBrunning Then
             If zhengdian Then
                 ' The slot is hour × 2 for :00 and hour × 2 + 1 for :30, so 14:30 uses slot 29 and
@@ -467,7 +470,7 @@ Public Class ClockFrm
         musicTask.Start()
     End Sub
     Private Sub isYinXiao() '音效提醒
-        ' An endless repeat needs the stop window, because only isStop ends that loop.
+        ' An endless repeat needs the stop window, because only isStop ends the repeating.
         If yxNum = 1000 Then stopSound.Show() '关闭
         Dim yinxiaoTask = New Thread(AddressOf PlayYinXiao) With {.IsBackground = True, .Priority = ThreadPriority.Normal}
         yinxiaoTask.Start()
@@ -475,18 +478,21 @@ Public Class ClockFrm
     Public Sub personSound()
         Play_Music(报时人 & "\" & yuyinName, AudioPlayMode.WaitToComplete)
     End Sub
+    Private yinxiaoRun As Integer
     Private Sub PlayYinXiao()
-        ' The flag is reset at start. Any later alert sets it to True, which ends this loop.
+        ' The flag is reset at start. Any later alert sets it to True, and a later effect starts a
+        ' new run before it resets the flag; either ends this loop.
+        Dim run As Integer = Interlocked.Increment(yinxiaoRun)
         isStop = False
         If yxNum = 1000 Then
-            Do Until isStop
+            Do Until isStop OrElse run <> yinxiaoRun
                 Play_Music("Sounds\音效\" & yxName, AudioPlayMode.WaitToComplete)
                 Thread.Sleep(500)
             Loop
         Else
             Dim i As Integer
             For i = 1 To yxNum Step 1
-                If isStop Then Exit For
+                If isStop OrElse run <> yinxiaoRun Then Exit For
                 Play_Music("Sounds\音效\" & yxName, AudioPlayMode.WaitToComplete)
                 Thread.Sleep(500)
             Next
@@ -560,14 +566,13 @@ Public Class ClockFrm
                     End With
                 End If
                 窗体位置(infoFrm, 10, 方向.右下)
+                ' The form is centred on the X of the tray click, then kept on the screen.
+                infoFrm.Left = cursorX - infoFrm.Width \ 2
                 If infoFrm.Left < 0 Then infoFrm.Left = 10
                 If infoFrm.Left + infoFrm.Width > Screen.PrimaryScreen.Bounds.Width Then infoFrm.Left = Screen.PrimaryScreen.Bounds.Width - infoFrm.Width - 10
                 If infoFrm.Top < 0 Then infoFrm.Top = 10
                 If infoFrm.Top + infoFrm.Height > Screen.PrimaryScreen.Bounds.Height Then infoFrm.Top = Screen.PrimaryScreen.Bounds.Height - infoFrm.Height - 10
                 infoFrm.MinimumSize = infoFrm.MaximumSize
-                ' This replaces the horizontal position clamped above and centres the form on the
-                ' X of the tray click.
-                infoFrm.Left = cursorX - infoFrm.Width \ 2
                 infoFrm.Show()
             End If
         End If

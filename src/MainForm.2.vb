@@ -22,7 +22,7 @@ Partial Public Class MainForm
         e.Graphics.FillRectangle(my, ry)
         e.Graphics.FillRectangle(ty1, tx)
         e.Graphics.FillRectangle(my1, ty)
-        mx.Dispose()
+        mx.Dispose() : my.Dispose() : ty1.Dispose() : my1.Dispose()
     End Sub
 
     Private Sub MainForm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dsPanel.MouseDown, jgPanel.MouseDown, yxPanel.MouseDown, tcPanel.MouseDown
@@ -384,22 +384,24 @@ Partial Public Class MainForm
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         ' The background is repainted first, otherwise the previous check mark or box stays
         ' visible under the new one.
-        e.Graphics.FillRectangle(New SolidBrush(BackColor), New Rectangle(0, 0, 200, 26)) '解决打勾有痕迹
+        Dim back As New SolidBrush(BackColor), textFont As New Font("微软雅黑", 12)
+        e.Graphics.FillRectangle(back, New Rectangle(0, 0, 200, 26)) '解决打勾有痕迹
         If cb.Enabled Then
             If cb.Checked Then
                 e.Graphics.DrawImage(My.Resources.Resource.GridiconsCheckmark2, 0, 4, 16, 16)
             Else
                 e.Graphics.DrawRectangle(penM, New Rectangle(0, 4, 16, 16))
             End If
-            e.Graphics.DrawString(cb.Text, New Font("微软雅黑", 12), Brushes.Black, New Point(22, 1))
+            e.Graphics.DrawString(cb.Text, textFont, Brushes.Black, New Point(22, 1))
         Else
             If cb.Checked Then
                 e.Graphics.DrawImage(My.Resources.Resource.disableGridiconsCheckmark2, 0, 4, 16, 16)
             Else
                 e.Graphics.DrawRectangle(penM, New Rectangle(0, 4, 16, 16))
             End If
-            e.Graphics.DrawString(cb.Text, New Font("微软雅黑", 12), Brushes.Gray, New Point(22, 1))
+            e.Graphics.DrawString(cb.Text, textFont, Brushes.Gray, New Point(22, 1))
         End If
+        back.Dispose() : textFont.Dispose()
     End Sub
 
 
@@ -464,6 +466,9 @@ Partial Public Class MainForm
             strFormat.LineAlignment = StringAlignment.Center
             e.Graphics.FillRectangle(BackBrush, e.Bounds)
             e.Graphics.DrawString(cbox.Items(e.Index).ToString, e.Font, TxtBrush, e.Bounds, strFormat)
+            strFormat.Dispose()
+            ' Only the selection brush is made here; Brushes.White is shared.
+            If (e.State And DrawItemState.Selected) <> 0 Then BackBrush.Dispose()
         End If
     End Sub
 

@@ -176,11 +176,10 @@ Partial Public Class MainForm
             tcComboBox2.SelectedIndex = 5
         End If
 
-        ' With no picture, the saved colours loaded above are replaced by the default blue and
-        ' white.
+        ' With no picture and no saved colours, the default blue and white are shown.
         If backpicture IsNot Nothing Then
             pBox.Image = backpicture
-        Else
+        ElseIf ReadStrFromINI("Data", "Popup", "config.ini") = "" Then
             pBox.BackColor = Color.FromArgb(0, 153, 255)
             tcLabel0.ForeColor = Color.White
         End If
@@ -315,7 +314,6 @@ Partial Public Class MainForm
     Private Sub colorbtn2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles colorbtn2.MouseMove
         If isMousePress Then
             tcLabel0.ForeColor = PickColorMove(e, colorbtn2)
-            pBox.Tag = "清除"
         End If
     End Sub
 

@@ -243,6 +243,7 @@ Public Class about
         linkTXT2.Text = ""
         txtBinfo.Visible = False
         ButtonOpen.Text = "声明"
+        ButtonWeb.Enabled = True
     End Sub
 
 

@@ -30,6 +30,7 @@ Public Class infoFrm
 
         e.Graphics.DrawLine(wP, 0, 0, 0, Me.Height)
         e.Graphics.DrawLine(wP, Me.Width - 1, 0, Me.Width - 1, Me.Height)
+        wP.Dispose()
     End Sub
 
     Private Sub infoFrm_Load(sender As Object, e As EventArgs) Handles MyBase.Load

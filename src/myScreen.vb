@@ -13,11 +13,13 @@ Public Module myScreen
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ispick = True
             Dim r = Screen.PrimaryScreen.Bounds
+            If bmp IsNot Nothing Then bmp.Dispose()
             bmp = New Bitmap(r.Width, r.Height)
             g = Graphics.FromImage(bmp)
             ' The primary screen is captured once on press, so later moves read colours from this
             ' still image rather than the live screen.
             g.CopyFromScreen(New Point(0, 0), New Point(0, 0), New Size(r.Width, r.Height))
+            g.Dispose()
             cur = Cursors.Cross
             Return cur
         End If
@@ -33,9 +35,10 @@ Public Module myScreen
         Dim pt = New Point(e.X, e.Y)
         If ispick Then
             ' Screen coordinates index the snapshot directly because it was copied from origin
-            ' (0,0); while not picking, the default Color is returned.
-            Dim x = but.PointToScreen(pt).X
-            Dim y = but.PointToScreen(pt).Y
+            ' (0,0), and a point off the primary screen takes its nearest edge; while not picking,
+            ' the default Color is returned.
+            Dim x = Math.Min(Math.Max(but.PointToScreen(pt).X, 0), bmp.Width - 1)
+            Dim y = Math.Min(Math.Max(but.PointToScreen(pt).Y, 0), bmp.Height - 1)
             Return bmp.GetPixel(x, y)
         End If
     End Function

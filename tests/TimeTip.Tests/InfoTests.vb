@@ -87,16 +87,19 @@ Public Class InfoTests
 
     <Fact>
     Public Sub J17_a_network_time_a_minute_off_at_start_asks_to_sync_and_the_refused_sync_is_told()
-        Start("NetTimeUrl=" & TimeServer(Date.Now.AddMinutes(10)))
-        Dim ask As Form = Answer("时间错误", DialogResult.Yes)
-        Dim told As Form = Nothing
-        Assert.True(WaitFor(Function()
-                                told = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f IsNot ask AndAlso f.GetType() Is ask.GetType())
-                                Return told IsNot Nothing
-                            End Function))
-        Assert.Equal("时间同步失败!", told.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(told))
-        told.Invoke(Sub() told.DialogResult = DialogResult.OK)
-        Assert.True(WaitFor(Function() Not Application.OpenForms.Cast(Of Form).Contains(told)))
+        ' The second source answers the first fetch only, so the fetch after the answer fails.
+        For Each source As String In {TimeServer(Date.Now.AddMinutes(10)), TimeServer(Date.Now.AddMinutes(10), 1)}
+            Start("NetTimeUrl=" & source)
+            Dim ask As Form = Answer("时间错误", DialogResult.Yes)
+            Dim told As Form = Nothing
+            Assert.True(WaitFor(Function()
+                                    told = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f IsNot ask AndAlso f.GetType() Is ask.GetType())
+                                    Return told IsNot Nothing
+                                End Function))
+            Assert.Equal("时间同步失败!", told.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(told))
+            told.Invoke(Sub() told.DialogResult = DialogResult.OK)
+            Assert.True(WaitFor(Function() Not Application.OpenForms.Cast(Of Form).Contains(told)))
+        Next
     End Sub
 
     <Fact>

@@ -174,19 +174,20 @@ Friend Module Program
         Return t.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, args)
     End Function
 
-    ''' <summary>A time source on this machine: answers every request with the given Date header.</summary>
-    Public Function TimeServer(ByVal answer As Date) As String
+    ''' <summary>A time source on this machine: answers the given number of requests with the given Date header, then refuses.</summary>
+    Public Function TimeServer(ByVal answer As Date, Optional ByVal answers As Integer = Integer.MaxValue) As String
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Dim t As New Thread(Sub()
-                                Do
+                                For i As Integer = 1 To answers
                                     Using client = listener.AcceptTcpClient(), stream = client.GetStream()
                                         Dim buffer(4095) As Byte
                                         stream.Read(buffer, 0, buffer.Length)
                                         Dim reply = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Date: " & answer.ToUniversalTime().ToString("r") & vbCrLf & "Content-Length: 0" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
                                         stream.Write(reply, 0, reply.Length)
                                     End Using
-                                Loop
+                                Next
+                                listener.Stop()
                             End Sub) With {.IsBackground = True}
         t.Start()
         Return "http://127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port & "/"

@@ -40,6 +40,25 @@ Public Class SettingsTests
                Assert.StartsWith("━━", Forms.timeFrm.Label1.Text)
            End Sub)
         Assert.Equal(RGB(0, 153, 255) & "|" & RGB(255, 255, 255) & "|12秒|20号|1", Ini("Popup"))
+
+        ' Saved colours are shown again with no picture.
+        Start("Popup=" & RGB(200, 10, 10) & "|" & RGB(1, 2, 3) & "|10秒|15号|0")
+        Ui(Sub() Assert.Equal(Color.FromArgb(200, 10, 10).ToArgb(), Forms.MainForm.pBox.BackColor.ToArgb()))
+        ' A text colour picked with the mouse, dragged off the screen, keeps the background picture.
+        Dim picture As String = IO.Path.Combine(Dir, "back.png")
+        Using b As New Bitmap(8, 8)
+            b.Save(picture)
+        End Using
+        Start("Backgroundimage=" & picture)
+        Ui(Sub()
+               Dim m As MainForm = Forms.MainForm
+               CallPrivate(m.colorbtn2, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+               CallPrivate(m.colorbtn2, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5000, -5000, 0))
+               CallPrivate(m.colorbtn2, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5000, -5000, 0))
+               m.tcStartBtn.PerformClick()
+               Assert.NotNull(backpicture)
+           End Sub)
+        Assert.Equal(picture, Ini("Backgroundimage"))
     End Sub
 
     <Fact>
