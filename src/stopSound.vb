@@ -13,8 +13,8 @@ Public Class stopSound
         ' Index -20 sets the extended window style to layered (0x80000) before the image is
         ' applied.
         SetWindowLong(CInt(Me.Handle), (-20), 524288)
-        Dim myClass4 As Class4 = New Class4()
-        myClass4.SetBits(Me, imgP)
+        Dim layered As New LayeredWindow()
+        layered.SetBits(Me, imgP)
         ' Sits 100 pixels left of the right edge, vertically centred; e.g. a 1920x1080 screen with
         ' a 58x58 image gives (1762, 511).
         Me.Location = New Point((Screen.PrimaryScreen.Bounds.Width - Me.Width - 100), CInt(Screen.PrimaryScreen.Bounds.Height / 2 - Me.Height / 2))

@@ -3,7 +3,7 @@ Imports System.Runtime.InteropServices
 ''' <summary>
 ''' 分层窗口：把位图连同逐像素透明度作为窗体内容（窗体须已设为 WS_EX_LAYERED）。
 ''' </summary>
-Public Class Class4
+Public Class LayeredWindow
     <StructLayout(LayoutKind.Sequential)>
     Private Structure POINTAPI
         Public x As Integer, y As Integer
