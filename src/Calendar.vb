@@ -48,7 +48,7 @@ Public Module Calendar
     ''' <summary>
     ''' 当天的公历和农历节日，多个用空格隔开；没有则为 ""。闰月不算节日。
     ''' </summary>
-    Public Function 中国节日3(d As Date) As String
+    Public Function 中国节日(d As Date) As String
         Dim 节日 As New List(Of String)
         Select Case d.Month & "/" & d.Day
             Case "1/1" : 节日.Add("元旦")
@@ -120,7 +120,7 @@ Public Module Calendar
     ''' isLunar 为 True：把 d 的年、月、日当作农历（非闰月）换成公历，日超出该月则取该月最后一天。
     ''' 为 False：把公历 d 换成农历年、月、日组成的 Date；二月的 29、30 日记作 28 日，好让任何年份都能构成日期。
     ''' </summary>
-    Public Function GetCovertDate(isLunar As Boolean, d As Date) As Date
+    Public Function GetConvertDate(isLunar As Boolean, d As Date) As Date
         If isLunar Then
             Dim L As Integer = 农历.GetLeapMonth(d.Year)
             Dim idx As Integer = d.Month

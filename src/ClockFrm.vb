@@ -96,9 +96,9 @@ Public Class ClockFrm
             ' Trailing LF and then CR are stripped because AppendLine adds its own line break.
             builder.AppendLine((dstr.TrimEnd(CType(vbLf, Char))).TrimEnd(CType(vbCr, Char)))
         End If
-        Dim strInfoC3 = 中国节日3(todayDate)
-        If strInfoC3 <> "" Then
-            builder.AppendLine("✿ " & strInfoC3)
+        Dim festivalStr = 中国节日(todayDate)
+        If festivalStr <> "" Then
+            builder.AppendLine("✿ " & festivalStr)
         End If
         builder.AppendLine("✿ " & 今天描述(todayDate))
         builder.AppendLine("✿ " & 距离春节天数(todayDate))
@@ -134,7 +134,7 @@ Public Class ClockFrm
     End Sub
 #End Region
 #Region "检查更新"
-    Dim LocalVerion As String
+    Dim LocalVersion As String
     Dim WebVer As String
     Private Sub checkVersion()
         Dim doUpdate As Integer = 100
@@ -144,7 +144,7 @@ Public Class ClockFrm
         End While
         ' Only 1 (the online version is newer) shows a message. -1, 0 and 404 stay silent.
         If doUpdate = 1 Then
-            MsgBox("时间提醒" & VbCrLf & "当前版本：" & LocalVerion & VbCrLf & "有新版本：" & WebVer & "      可供升级,欢迎使用！" & VbCrLf & VbCrLf & "请到华军软件园或者联想应用商店下载新版本吧!", MsgBoxStyle.Information + MsgBoxStyle.SystemModal, "有新版本")
+            MsgBox("时间提醒" & VbCrLf & "当前版本：" & LocalVersion & VbCrLf & "有新版本：" & WebVer & "      可供升级,欢迎使用！" & VbCrLf & VbCrLf & "请到华军软件园或者联想应用商店下载新版本吧!", MsgBoxStyle.Information + MsgBoxStyle.SystemModal, "有新版本")
         End If
     End Sub
     Private Function CheckVer() As Integer
@@ -167,10 +167,10 @@ Public Class ClockFrm
             ' Digits and punctuation are kept, so "V2.1.0版" becomes "2.1.0".
             WebVer = GetNumbers(part4)
             Dim myFileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Application.ExecutablePath)
-            LocalVerion = myFileVersionInfo.FileVersion
+            LocalVersion = myFileVersionInfo.FileVersion
             ' Version rejects strings such as "2" or ""; the exception lands in the Catch and
             ' gives 404.
-            code = FindVerion(WebVer, LocalVerion)
+            code = CompareVersion(WebVer, LocalVersion)
         Catch
             code = 404
         End Try
@@ -179,7 +179,7 @@ Public Class ClockFrm
     ''' <summary>
     ''' Version compares each part as a number, so 1.10 ranks above 1.9.
     ''' </summary>
-    Private Function FindVerion(ByVal findVer As String, ByVal localVer As String) As Integer
+    Private Function CompareVersion(ByVal findVer As String, ByVal localVer As String) As Integer
         Dim finded As New Version(findVer)
         Dim current As New Version(localVer)
         Dim result As Integer = finded.CompareTo(current)
@@ -355,11 +355,11 @@ Public Class ClockFrm
         End If
         公历转农历日期(Date.Now).Split(" ")
         ADDlistStr()
-        Dim checkVertion As New Thread(AddressOf checkVersion) With {
+        Dim checkVersionTask As New Thread(AddressOf checkVersion) With {
                 .IsBackground = True,
                 .Priority = ThreadPriority.Normal
                 }
-        checkVertion.Start()
+        checkVersionTask.Start()
         Dim 检查时间 = New Thread(AddressOf CheckTime) With {
            .IsBackground = True,
             .Priority = ThreadPriority.Normal
@@ -520,7 +520,7 @@ Public Class ClockFrm
         RemoveHandler MyBase.Closing, AddressOf ClockFrm_Closing
         Application.Exit()
     End Sub
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关于ToolStripMenuItem.Click
+    Private Sub 关于ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关于ToolStripMenuItem.Click
         about.Show()
     End Sub
 
@@ -601,7 +601,7 @@ Public Class ClockFrm
                     Else
                         ' A lunar birthday uses this year's month and day, converted to a solar
                         ' date.
-                        Dim gl As Date = GetCovertDate(True, CDate(CStr(todayDate.Year) & "/" & CDate(box(2)).Month & "/" & CDate(box(2)).Day))
+                        Dim gl As Date = GetConvertDate(True, CDate(CStr(todayDate.Year) & "/" & CDate(box(2)).Month & "/" & CDate(box(2)).Day))
                         xinxi = 生日提示(gl, box(1), box(0))
                     End If
                     If xinxi.Contains("还剩") Then
@@ -615,7 +615,7 @@ Public Class ClockFrm
                                 ' If this year's birthday has passed, next year's is computed
                                 ' instead.
                                 If box(0) = "农历" Then
-                                    gl = GetCovertDate(True, CDate(CStr(todayDate.Year + 1) & "/" & CDate(box(2)).Month & "/" & CDate(box(2)).Day))
+                                    gl = GetConvertDate(True, CDate(CStr(todayDate.Year + 1) & "/" & CDate(box(2)).Month & "/" & CDate(box(2)).Day))
                                 Else
                                     gl = DateSerial(todayDate.Year + 1, CDate(box(2)).Month, CDate(box(2)).Day)
                                 End If
@@ -669,7 +669,7 @@ Public Class ClockFrm
         e.Cancel = True
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 设置ToolStripMenuItem1.Click
+    Private Sub 设置ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 设置ToolStripMenuItem1.Click
         MainForm.Show()
         MainForm.Activate()
     End Sub

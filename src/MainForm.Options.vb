@@ -88,16 +88,16 @@ Partial Public Class MainForm
         ToolTip1.SetToolTip(yxStartBtn, "已保存设置")
     End Sub
 
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yxPictureBox2.Click
+    Private Sub yxPictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yxPictureBox2.Click
         If yxComboBox3.Items.Count > 0 Then
             Play_Music("Sounds\音效\" & yxComboBox3.Text, AudioPlayMode.Background)
         End If
     End Sub
-    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles yxPictureBox1.Click
+    Private Sub yxPictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles yxPictureBox1.Click
         Play_Music(报时人 & "\" & yxComboBox2.Text, AudioPlayMode.Background)
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yxComboBox1.SelectedIndexChanged
+    Private Sub yxComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yxComboBox1.SelectedIndexChanged
         报时人 = "Sounds\" & yxComboBox1.Text
     End Sub
 
@@ -115,7 +115,7 @@ Partial Public Class MainForm
 
 #Region "自定义弹窗"
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcButton1.Click
+    Private Sub tcButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcButton1.Click
         Dim tmpClr As Color = GetDialogColor()
         ' Color.Empty prints as "Color [Empty]", so this test skips the update when no colour was
         ' chosen.
@@ -130,7 +130,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcButton2.Click
+    Private Sub tcButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcButton2.Click
         Dim tmpClr As Color = GetDialogColor()
         If Not tmpClr.ToString.ToLower.Contains("empty") Then
             tcLabel0.ForeColor = tmpClr
@@ -322,7 +322,7 @@ Partial Public Class MainForm
         Me.Cursor = PickColorUp(Me.Cursor)
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcComboBox2.SelectedIndexChanged
+    Private Sub tcComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcComboBox2.SelectedIndexChanged
         tcLabel0.Font = New Font("微软雅黑", tcComboBox2.Text.Trim.Replace("号", ""), System.Drawing.FontStyle.Regular, GraphicsUnit.Point)
         ' Recentring is needed because the new font changes the label size.
         tcLabel0.Location = New Point((pBox.Width - tcLabel0.Width) \ 2, (pBox.Height - tcLabel0.Height) \ 2)
@@ -385,7 +385,7 @@ Partial Public Class MainForm
 
     
 #Region "时段设置"
-    Private Sub tcLabel3_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcLabel0.DoubleClick, pBox.DoubleClick
+    Private Sub pBox_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tcLabel0.DoubleClick, pBox.DoubleClick
         打开图像()
     End Sub
 

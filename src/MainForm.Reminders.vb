@@ -33,7 +33,7 @@ Partial Public Class MainForm
         SendMessage(Me.Handle, 274, 61458, 0)
     End Sub
 
-    Private Sub Label33_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.MouseEnter, Label2.MouseEnter, Label4.MouseEnter, Label5.MouseEnter, Label6.MouseEnter
+    Private Sub Label_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.MouseEnter, Label2.MouseEnter, Label4.MouseEnter, Label5.MouseEnter, Label6.MouseEnter
         Dim labd = CType(sender, Label)
         ' Tag "1" marks the selected tab. Hover styling is skipped for it so the selected look is
         ' not overwritten.
@@ -66,7 +66,7 @@ Partial Public Class MainForm
         zbPanel.BringToFront()
     End Sub
 
-    Private Sub Label123_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.Click, Label2.Click, Label4.Click, Label5.Click, Label6.Click
+    Private Sub Label_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.Click, Label2.Click, Label4.Click, Label5.Click, Label6.Click
         Dim labd = CType(sender, Label)
         If labd.Tag = "1" Then Exit Sub
         clearbackcolor()
@@ -149,16 +149,16 @@ Partial Public Class MainForm
     ''' should be at least 10 px each way, or the edges overlap.
     ''' </summary>
     Private Function RoundRectangle2(ByVal rectangle As Rectangle) As GraphicsPath
-        Dim EllipseDiamater As Integer = 10
+        Dim EllipseDiameter As Integer = 10
         Dim path As GraphicsPath = New GraphicsPath()
-        path.AddArc(rectangle.X, rectangle.Y, EllipseDiamater, EllipseDiamater, 180, 90)
-        path.AddLine(rectangle.X + EllipseDiamater, rectangle.Y, rectangle.X + rectangle.Width - EllipseDiamater, rectangle.Y)
-        path.AddArc(rectangle.X + rectangle.Width - EllipseDiamater, rectangle.Y, EllipseDiamater, EllipseDiamater, 270, 90)
-        path.AddLine(rectangle.X + rectangle.Width, rectangle.Y + EllipseDiamater, rectangle.X + rectangle.Width, rectangle.Y + rectangle.Height - EllipseDiamater)
-        path.AddArc(rectangle.X + rectangle.Width - EllipseDiamater, rectangle.Y + rectangle.Height - EllipseDiamater, EllipseDiamater, EllipseDiamater, 0, 90)
-        path.AddLine(rectangle.X + rectangle.Width - EllipseDiamater, rectangle.Y + rectangle.Height, rectangle.X + EllipseDiamater, rectangle.Y + rectangle.Height)
-        path.AddArc(rectangle.X, rectangle.Y + rectangle.Height - EllipseDiamater, EllipseDiamater, EllipseDiamater, 90, 90)
-        path.AddLine(rectangle.X, rectangle.Y + rectangle.Height - EllipseDiamater, rectangle.X, rectangle.Y + EllipseDiamater)
+        path.AddArc(rectangle.X, rectangle.Y, EllipseDiameter, EllipseDiameter, 180, 90)
+        path.AddLine(rectangle.X + EllipseDiameter, rectangle.Y, rectangle.X + rectangle.Width - EllipseDiameter, rectangle.Y)
+        path.AddArc(rectangle.X + rectangle.Width - EllipseDiameter, rectangle.Y, EllipseDiameter, EllipseDiameter, 270, 90)
+        path.AddLine(rectangle.X + rectangle.Width, rectangle.Y + EllipseDiameter, rectangle.X + rectangle.Width, rectangle.Y + rectangle.Height - EllipseDiameter)
+        path.AddArc(rectangle.X + rectangle.Width - EllipseDiameter, rectangle.Y + rectangle.Height - EllipseDiameter, EllipseDiameter, EllipseDiameter, 0, 90)
+        path.AddLine(rectangle.X + rectangle.Width - EllipseDiameter, rectangle.Y + rectangle.Height, rectangle.X + EllipseDiameter, rectangle.Y + rectangle.Height)
+        path.AddArc(rectangle.X, rectangle.Y + rectangle.Height - EllipseDiameter, EllipseDiameter, EllipseDiameter, 90, 90)
+        path.AddLine(rectangle.X, rectangle.Y + rectangle.Height - EllipseDiameter, rectangle.X, rectangle.Y + EllipseDiameter)
         path.CloseFigure()
         Return path
     End Function

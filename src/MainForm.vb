@@ -269,7 +269,7 @@ Partial Public Class MainForm
         ToolTip2.SetToolTip(TextBox1, "不添加文字，将会使用预置内容显示！" + vbCrLf + "不想添加文字并且禁止输入框显示" + vbCrLf + "在定时界面空白处试试鼠标右键")
     End Sub
 
-    Private Sub saveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsgSaveBtn.Click
+    Private Sub MsgSaveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsgSaveBtn.Click
         If Not Directory.Exists(Path.Combine(Application.StartupPath, "Msgfiles")) Then
             Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Msgfiles"))
         End If

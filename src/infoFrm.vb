@@ -164,7 +164,7 @@ Public Class infoFrm
         Me.Close() : Me.Dispose()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CopyToolStripMenuItem1.Click
+    Private Sub CopyToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CopyToolStripMenuItem1.Click
         Clipboard.SetText(Label1.Text)
     End Sub
 

@@ -26,10 +26,10 @@ Public Class timeFrm
     ''' 窗体下降动画
     ''' </summary>
     Private Sub timeFrm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        ' c() must run first because it sizes the form from the text. FX is still 0 here, so the
-        ' InScreen call inside c() does nothing; the one at the end of SetFrmPositon applies.
-        c()
-        SetFrmPositon()  '设定窗体位置
+        ' CreateFrm must run first because it sizes the form from the text. FX is still 0 here, so
+        ' its InScreen call does nothing; the one at the end of SetFrmPosition applies.
+        CreateFrm()
+        SetFrmPosition()  '设定窗体位置
         fadeTimer.Start() '窗体显示动画开始
         Me.MinimumSize = New Size(Me.Width, Me.Height)
         ContextMenuStrip1.RenderMode = ToolStripRenderMode.Professional
@@ -67,7 +67,7 @@ Public Class timeFrm
             Me.Opacity = fadeValue
         Else
             ExitTimer.Stop()
-            ' Saved as "Left|Top" so SetFrmPositon can restore it next time.
+            ' Saved as "Left|Top" so SetFrmPosition can restore it next time.
             BSAPI.WriteINI("Data", "MsgXY", Me.Left & "|" & Me.Top, "config.ini")
             Me.Close()
         End If
@@ -86,7 +86,7 @@ Public Class timeFrm
     End Sub
 
 #Region "生成窗体及属性"
-    Sub c()
+    Sub CreateFrm()
         LoadMe = True
         Me.Opacity = 0
         If Not backpicture Is Nothing Then
@@ -129,7 +129,7 @@ Public Class timeFrm
 #End Region
 
 #Region "设定窗体位置"
-    Sub SetFrmPositon()
+    Sub SetFrmPosition()
         ' If the direction is not recognised, FX stays 0 and InScreen does no clamping.
         Select Case BSAPI.任务栏方向和高度(GD)
             Case "上"
@@ -208,7 +208,7 @@ Public Class timeFrm
             End Try
         End If
 
-        ' Only case 18 sets mingY, so c() shows Label1 just for quotes.
+        ' Only case 18 sets mingY, so CreateFrm shows Label1 just for quotes.
         mingY = False
         Select Case aa
             Case 0

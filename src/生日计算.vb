@@ -10,7 +10,7 @@ Public Class 生日计算
         Dim d As Date = BirthPicker.Value.Date
         If 农历Radio.Checked Then
             kind = "农历"
-            d = GetCovertDate(False, d)
+            d = GetConvertDate(False, d)
         End If
         WriteINI("Data", "birthday", EncryptDes(kind & "|" & NameBox.Text & "|" & d.Year & "/" & d.Month & "/" & d.Day, "KEY_HERE", "IV__HERE"), "config.ini")
         Close()

@@ -79,10 +79,10 @@ Public Class InfoTests
     <Fact>
     Public Sub Lunar_dates_name_leap_months_and_find_new_years_eve_at_the_end_of_a_short_last_month()
         Assert.Equal("乙巳蛇年 闰六月初一", 公历转农历日期(#7/25/2025#))
-        Assert.Equal("除夕", 中国节日3(#2/16/2026#))
+        Assert.Equal("除夕", 中国节日(#2/16/2026#))
         Assert.Equal("距离春节还有 1 天", 距离春节天数(#2/16/2026#))
         ' 七夕 of a year whose leap month comes before it.
-        Assert.Equal(#8/29/2025#, GetCovertDate(True, #7/7/2025#))
+        Assert.Equal(#8/29/2025#, GetConvertDate(True, #7/7/2025#))
     End Sub
 
     <Fact>
@@ -109,8 +109,8 @@ Public Class InfoTests
         Ui(Sub() clock = Forms.ClockFrm)
         Dim fileVersion As String = FileVersionInfo.GetVersionInfo(GetType(ClockFrm).Assembly.Location).FileVersion
         Assert.Equal("2.3.0.0", fileVersion)
-        Assert.Equal(1, CallPrivate(clock, "FindVerion", CallPrivate(clock, "GetNumbers", "时间提醒 V2.4.1版"), fileVersion))
-        Assert.Equal(-1, CallPrivate(clock, "FindVerion", "2.2", fileVersion))
+        Assert.Equal(1, CallPrivate(clock, "CompareVersion", CallPrivate(clock, "GetNumbers", "时间提醒 V2.4.1版"), fileVersion))
+        Assert.Equal(-1, CallPrivate(clock, "CompareVersion", "2.2", fileVersion))
         Assert.Equal(404, CallPrivate(clock, "CheckVer"))
     End Sub
 End Class
