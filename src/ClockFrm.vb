@@ -2,7 +2,6 @@ Imports System.ComponentModel
 Imports System.IO
 Imports System.Media
 Imports System.Threading
-Imports System.Net.WebClient
 Imports microsoft.VisualBasic
 
 Public Class ClockFrm
@@ -94,7 +93,7 @@ Public Class ClockFrm
         Dim dstr As String = GetBirth(todayDate)
         If dstr IsNot Nothing AndAlso dstr.Length > 0 Then
             ' Trailing LF and then CR are stripped because AppendLine adds its own line break.
-            builder.AppendLine((dstr.TrimEnd(CType(vbLf, Char))).TrimEnd(CType(vbCr, Char)))
+            builder.AppendLine(dstr.TrimEnd(vbLf).TrimEnd(vbCr))
         End If
         Dim festivalStr = 中国节日(todayDate)
         If festivalStr <> "" Then
@@ -150,7 +149,6 @@ Public Class ClockFrm
     Private Function CheckVer() As Integer
         Dim code As Integer
         Try
-            Dim client = New System.Net.WebClient()
             Dim html As String = GetWebPageSource("https://www.onlinedown.net/soft/10122812.htm")
             Dim idx As Integer = html.IndexOf("<h1 class=""cname"">")
             If idx = -1 Then

@@ -30,8 +30,7 @@ Partial Public Class MainForm
 
     Private Sub YinXiaoForm_Load()
         yxStartBtn.Image = My.Resources.Resource.button_normal
-        Dim tt As New List(Of String)
-        tt = SelectWav()
+        Dim tt As List(Of String) = SelectWav()
         If tt.Count > 0 Then
             yxComboBox3.Items.AddRange(tt.ToArray)
             yxComboBox3.SelectedIndex = 0
@@ -167,7 +166,7 @@ Partial Public Class MainForm
         End If
 
         '添加文字大小
-        For i As Integer = 10 To WM_ACTIVATEAPP
+        For i As Integer = 10 To 28
             tcComboBox2.Items.Add(i & "号")
         Next
         tcComboBox2.SelectedIndex = tcComboBox2.Items.IndexOf(ftsize & "号")

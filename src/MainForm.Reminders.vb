@@ -11,12 +11,12 @@ Partial Public Class MainForm
         Dim ry As New Rectangle(0, Me.Height - 1, Me.Width, 1)
         Dim tx As New Rectangle(0, 0, 10, Me.Height)
         Dim ty As New Rectangle(0, 0, Me.Width, 1)
-        Dim mx As System.Drawing.Drawing2D.LinearGradientBrush = New LinearGradientBrush(rx, System.Drawing.Color.FromArgb(CType(87, Byte), CType(196, Byte), CType(249, Byte)), System.Drawing.Color.FromArgb(CType(53, Byte), CType(115, Byte), CType(243, Byte)), LinearGradientMode.Vertical)
-        Dim my As System.Drawing.Drawing2D.LinearGradientBrush = New LinearGradientBrush(ry, System.Drawing.Color.FromArgb(CType(87, Byte), CType(196, Byte), CType(249, Byte)), System.Drawing.Color.FromArgb(CType(53, Byte), CType(115, Byte), CType(243, Byte)), LinearGradientMode.Horizontal)
+        Dim mx As New LinearGradientBrush(rx, Color.FromArgb(87, 196, 249), Color.FromArgb(53, 115, 243), LinearGradientMode.Vertical)
+        Dim my As New LinearGradientBrush(ry, Color.FromArgb(87, 196, 249), Color.FromArgb(53, 115, 243), LinearGradientMode.Horizontal)
         ' The left and top strips swap the gradient colors relative to the right and bottom
         ' strips.
-        Dim ty1 As System.Drawing.Drawing2D.LinearGradientBrush = New LinearGradientBrush(tx, System.Drawing.Color.FromArgb(CType(53, Byte), CType(115, Byte), CType(243, Byte)), System.Drawing.Color.FromArgb(CType(87, Byte), CType(196, Byte), CType(249, Byte)), LinearGradientMode.Vertical)
-        Dim my1 As System.Drawing.Drawing2D.LinearGradientBrush = New LinearGradientBrush(ty, System.Drawing.Color.FromArgb(CType(53, Byte), CType(115, Byte), CType(243, Byte)), System.Drawing.Color.FromArgb(CType(87, Byte), CType(196, Byte), CType(249, Byte)), LinearGradientMode.Horizontal)
+        Dim ty1 As New LinearGradientBrush(tx, Color.FromArgb(53, 115, 243), Color.FromArgb(87, 196, 249), LinearGradientMode.Vertical)
+        Dim my1 As New LinearGradientBrush(ty, Color.FromArgb(53, 115, 243), Color.FromArgb(87, 196, 249), LinearGradientMode.Horizontal)
 
         e.Graphics.FillRectangle(mx, rx)
         e.Graphics.FillRectangle(my, ry)
@@ -38,7 +38,7 @@ Partial Public Class MainForm
         ' Tag "1" marks the selected tab. Hover styling is skipped for it so the selected look is
         ' not overwritten.
         If labd.Tag <> "1" Then
-            labd.ForeColor = Color.FromArgb(CType(0, Byte), CType(0, Byte), CType(0, Byte))
+            labd.ForeColor = Color.FromArgb(0, 0, 0)
             labd.Font = New Font("微软雅黑", 18, FontStyle.Bold)
             labd.Image = My.Resources.Resource.圆角白
         End If
@@ -47,7 +47,7 @@ Partial Public Class MainForm
     Private Sub Label_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.MouseLeave, Label2.MouseLeave, Label4.MouseLeave, Label5.MouseLeave, Label6.MouseLeave
         Dim labd = CType(sender, Label)
         If labd.Tag <> "1" Then
-            labd.ForeColor = Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(255, Byte))
+            labd.ForeColor = Color.FromArgb(255, 255, 255)
             labd.Image = Nothing
             labd.Font = New Font("微软雅黑", UifontSize)
         End If
@@ -62,7 +62,7 @@ Partial Public Class MainForm
         Label1.ForeColor = Color.White
         dsDateTimePicker1.Value = DateTime.Now
         Label1.Font = New Font("微软雅黑", 18, FontStyle.Bold)
-        If startZhengBan Then clrLabel1.BackColor = Color.FromArgb(CType(126, Byte), CType(186, Byte), CType(40, Byte))
+        If startZhengBan Then clrLabel1.BackColor = Color.FromArgb(126, 186, 40)
         zbPanel.BringToFront()
     End Sub
 
@@ -201,7 +201,7 @@ Partial Public Class MainForm
             ContextMenuStrip1.Enabled = True
             EnabledControls(dsPanel)
             dsStartBtn.Text = "应用"
-            clrLabel2.BackColor = Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(255, Byte))
+            clrLabel2.BackColor = Color.FromArgb(255, 255, 255)
             DingS = False
             ' The fourth field records that timing is off, so the next launch does not restart it.
             BSAPI.WriteINI("Data", "定时选项", dsCheckBox1.Checked.ToString & "|" & dsCheckBox2.Checked.ToString & "|" & dsCheckBox3.Checked.ToString & "|" & "False", "config.ini")
@@ -232,7 +232,7 @@ Partial Public Class MainForm
                 DisabledControls(dsPanel)
                 dsStartBtn.Text = "取消"
                 DingS = True
-                clrLabel2.BackColor = Color.FromArgb(CType(126, Byte), CType(186, Byte), CType(40, Byte))
+                clrLabel2.BackColor = Color.FromArgb(126, 186, 40)
                 dsListBox1.ClearSelected()
                 Sleep(3000)
                 countDS = 0
@@ -477,7 +477,7 @@ Partial Public Class MainForm
             isStop = True
             My.Computer.Audio.Stop()
             EnabledControls(jgPanel)
-            clrLabel3.BackColor = Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(255, Byte))
+            clrLabel3.BackColor = Color.FromArgb(255, 255, 255)
             jgStartBtn.Text = "应用"
             JianGeTiXing = False
             JGXuanZhe = Nothing
@@ -509,7 +509,7 @@ Partial Public Class MainForm
         DisabledControls(jgPanel)
         jgStartBtn.Text = "取消"
         JianGeTiXing = True
-        clrLabel3.BackColor = Color.FromArgb(CType(126, Byte), CType(186, Byte), CType(40, Byte))
+        clrLabel3.BackColor = Color.FromArgb(126, 186, 40)
         BSAPI.WriteINI("Data", "间隔选项", jgCheckBox1.Checked.ToString() & "|" & jgCheckBox2.Checked.ToString() & "|" & jgCheckBox3.Checked.ToString() & "|" & "True" & "|" & jgComboBox1.SelectedIndex & "|" & jgComboBox2.SelectedIndex, "config.ini")
     End Sub
 

@@ -30,7 +30,6 @@ Partial Public Class MainForm
     Private Const CS_DROPSHADOW As Integer = &H20000
     Private Const WM_NCPAINT As Integer = &H85
     Private Const WM_NCHITTEST As Integer = &H84
-    Private Const WM_ACTIVATEAPP As Integer = &H1C
 
     <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
     Private Shared Function DwmIsCompositionEnabled(ByRef enabled As Integer) As Integer
