@@ -638,19 +638,19 @@ Public Class ClockFrm
         ElseIf Idayspan = 1 Then
             Return ("★ 明天是 " & yname & " 的" & GLNL & "生日")
         ElseIf Idayspan >= 2 Then
-            Dim xxx As String
+            Dim whichYear As String
             If GLNL = "公历" Then
                 If 今年公历.Year = Now.Year Then
-                    xxx = "今年"
+                    whichYear = "今年"
                 Else
-                    xxx = "明年"
+                    whichYear = "明年"
                 End If
             Else
                 ' Lunar dates always say "今年" here. GetBirth rewrites the text for next year's
                 ' date.
-                xxx = "今年"
+                whichYear = "今年"
             End If
-            Return ("★ 距" & xxx & " " & yname & " 的" & GLNL & "生日还剩 " & Math.Abs(Idayspan) & " 天")
+            Return ("★ 距" & whichYear & " " & yname & " 的" & GLNL & "生日还剩 " & Math.Abs(Idayspan) & " 天")
         ElseIf Idayspan < 0 Then
             Return ("★ 距今年 " & yname & " 的" & GLNL & "生日已过去 " & Math.Abs(Idayspan) & " 天")
         End If

@@ -470,8 +470,8 @@ Partial Public Class MainForm
         ' timeList holds 48 half-hour slots, and every slot is reset before the checked indices
         ' are applied. Even indices count as on-the-hour slots and odd indices as half-hour slots
         ' in the checks below.
-        For volt As Integer = 0 To 47
-            timeList(volt) = False
+        For slot As Integer = 0 To 47
+            timeList(slot) = False
         Next
         Dim tmp As New List(Of String)
         For lp As Integer = 0 To CheckedListBox1.CheckedItems.Count - 1

@@ -178,20 +178,20 @@ Public Class timeFrm
     Private Function ShowStr() As String
         Dim SStr As String = ""
         Dim rd As New Random(Now.Millisecond)
-        Dim aa As Integer
+        Dim tipIndex As Integer
         ' Next excludes its upper bound. 0 shows tips 0–17 only, 1 shows a quote only, and any
         ' other value shows any of 0–18.
         Select Case JGWenzhi
             Case 0
-                aa = rd.Next(0, 18)
+                tipIndex = rd.Next(0, 18)
             Case 1
-                aa = 18
+                tipIndex = 18
             Case Else
-                aa = rd.Next(0, 19)
+                tipIndex = rd.Next(0, 19)
         End Select
 
         ' The file is named by hour and minute, so 14:05 reads Msgfiles\1405.msg. A non-empty file
-        ' wins, and aa=100 matches no case so SStr is kept. A missing or empty file picks 0–18
+        ' wins, and tipIndex=100 matches no case so SStr is kept. A missing or empty file picks 0–18
         ' regardless of JGWenzhi.
         If DingS Then
             Dim tmpText As String = ""
@@ -199,18 +199,18 @@ Public Class timeFrm
                 tmpText = File.ReadAllText(Path.Combine(Application.StartupPath, "Msgfiles\" & DateTime.Now.ToString("HHmm") & ".msg"))
                 If tmpText.Length > 0 Then
                     SStr = tmpText
-                    aa = 100
+                    tipIndex = 100
                 Else
-                    aa = rd.Next(0, 19)
+                    tipIndex = rd.Next(0, 19)
                 End If
             Catch
-                aa = rd.Next(0, 19)
+                tipIndex = rd.Next(0, 19)
             End Try
         End If
 
         ' Only case 18 sets mingY, so CreateFrm shows Label1 just for quotes.
         mingY = False
-        Select Case aa
+        Select Case tipIndex
             Case 0
                 SStr = "长时间坐着，恐造成腹部肥胖，消化不良甚至便秘。走动一下吧，其燃烧的卡路里是坐着的两倍！"
             Case 1
